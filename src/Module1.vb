@@ -123,16 +123,15 @@ Module Module1
         Dim j As Long
         Dim GF As Long = RegWqGF.GetUpperBound(0)
         ' Entries are stored from index 1; index 0 of Gen_Fol, Gen_Vol and Gen_Option stays
-        ' unused. A row is dropped when folder and volume both match an entry already collected,
-        ' so the first row's option is kept.
+        ' unused. A row without a generation folder is dropped, and so is a row whose folder and
+        ' volume both match an entry already collected, so the first row's option is kept.
         IGenFol = 0
+        ReDim Gen_Fol(0)
+        ReDim Gen_Vol(0)
+        ReDim Gen_Option(0)
         For i = 0 To GF
-            Dim sw_dup As Boolean = False
+            Dim sw_dup As Boolean = (RegWqGF(i) = "")
             For j = 1 To IGenFol
-                If RegWqGF(i) = "" Then
-                    sw_dup = True
-                    Exit For
-                End If
                 If RegWqGF(i) = Gen_Fol(j) And RegWqGV(i) = Gen_Vol(j) Then
                     sw_dup = True
                     Exit For

@@ -164,7 +164,7 @@ Public Class 開始
 
     Private Sub オプション設定ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles オプション設定ToolStripMenuItem1.Click
 
-
+        Me.WindowState = FormWindowState.Minimized
         オプション.Show()
     End Sub
 

@@ -247,18 +247,18 @@ Public Class 世代管理
         End If
 
         '世代バックアップ先のフォルダとボリュームをリストボックスに表示する
-        For i = 1 To IGenFol
+        For i = IGenFol To 1 Step -1
             If Gen_Fol(i) <> "" Then
                 ListBox1.Items.Add("<Folder>" + Gen_Fol(i) + " <Volume>" + Gen_Vol(i))
             End If
         Next
         '初期表示はリストボックスの先頭を選択
         Try
-            ' This list is filled from index 1 upward, so position 0 matches Gen_Vol(1). If the
-            ' list is empty, the catch clears the selection.
+            ' This list is filled from IGenFol downward, so position 0 matches Gen_Vol(IGenFol). If
+            ' the list is empty, the catch clears the selection.
             ListBox1.SelectedIndex = 0
-            Opt_GenVol = Gen_Vol(1)
-            Opt_GenFol = Gen_Fol(1)
+            Opt_GenVol = Gen_Vol(IGenFol)
+            Opt_GenFol = Gen_Fol(IGenFol)
         Catch ex As Exception
             Opt_GenVol = ""
             Opt_GenFol = ""

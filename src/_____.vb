@@ -70,7 +70,8 @@ Public Class オプション
         If Opt_MonthSedai <> KikanMonth.SelectedItem Then SwModify = True
         If Opt_YearSedai <> KikanYear.SelectedItem Then SwModify = True
 
-        ' Only Yes writes the Opt_ values and calls Reg_Put; No leaves them as they were.
+        ' Only Yes writes the Opt_ values and calls Reg_Put; No leaves them as they were and
+        ' restores Reg_Start.
         If SwModify Then
             If MessageBox.Show("オプション設定を変更しています。はい=変更結果保持　いいえ=元のまま", "オプション設定の維持確認", _
                                MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
@@ -79,10 +80,13 @@ Public Class オプション
                 Opt_MonthSedai = KikanMonth.SelectedItem
                 Opt_YearSedai = KikanYear.SelectedItem
                 Reg_Put()
+            Else
+                Reg_Start = Bef_Reg_Start
             End If
         End If
         ' ControlBox is off, so this menu item is the only way to close the form.
         Dispose()
+        開始.WindowState = FormWindowState.Normal
     End Sub
 
 End Class

@@ -448,12 +448,10 @@ Public Class 世代管理処理実行
                 If RegWqTF(IIgg) <> "" Then
                     SW_SedaiJikko = True
                     Dim wary() As String
-                    wary = RegWqFF(IIgg).Split("\")
-                    Dim n As Long
-                    n = wary.GetUpperBound(0)
-                    ' Only the last segment of the source path is used, so "C:\data\docs"
-                    ' contributes "docs".
-                    DoFromFol = RegWqTF(IIgg) & "\" & DoToFolSuffix & "\" & RegWqFV(IIgg) & "\" & wary(n)
+                    wary = RegWqFF(IIgg).Split(":")
+                    ' The part after the colon is used, as Back_Up_Jikko wrote it, so "C:\data\docs"
+                    ' contributes "\data\docs".
+                    DoFromFol = RegWqTF(IIgg) & "\" & DoToFolSuffix & "\" & RegWqFV(IIgg) & wary(1)
                     DoToFol = Opt_GenFol & "\Day-1\" & RegWqFV(IIgg)
 
                     jj = 1

@@ -105,9 +105,8 @@ Public Class バックアップ対象設定
         FolderBrowserDialog1.ShowDialog()
         PathnmFROM = FolderBrowserDialog1.SelectedPath
         If PathnmFROM = "" Then
-            If MessageBox.Show("バックアップ元の装置とフォルダを指定してください", "バックアップ元のフォルダ指定", MessageBoxButtons.OKCancel) = DialogResult.Cancel Then
-                Exit Sub
-            End If
+            MessageBox.Show("バックアップ元の装置とフォルダを指定してください", "バックアップ元のフォルダ指定", MessageBoxButtons.OKCancel)
+            Exit Sub
         End If
 
         Dim w As String = ""
