@@ -1,0 +1,105 @@
+' Each test goes through the program's own code under Mono: the settings, the drive check of the
+' backup run, the generation lists and the volume rename. None reaches a message box or a folder
+' dialog, and each keeps its settings under its own application name.
+Public Class ProgramTests
+    Private ReadOnly Work As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "WindowsApplication1.Tests")
+
+    Public Sub New()
+        Reg_appl = "WindowsApplication1.Tests"
+        If GetSetting(Reg_appl, Reg_key, "Version", "") <> "" Then DeleteSetting(Reg_appl)
+        If System.IO.Directory.Exists(Work) Then System.IO.Directory.Delete(Work, True)
+        System.IO.Directory.CreateDirectory(Work)
+        ' Equal old and new generation counts keep Reg_Put from warning.
+        Opt_DaySedai = "3" : Opt_MonthSedai = "1" : Opt_YearSedai = "1"
+        Opt_OldDaySedai = "3" : Opt_OldMonthSedai = "1" : Opt_OldYearSedai = "1"
+    End Sub
+
+    Private Sub SetTargets(ff() As String, fv() As String, tf() As String, tv() As String, gf() As String, gv() As String, go() As String)
+        RegWqFF = ff : RegWqFV = fv : RegWqTF = tf : RegWqTV = tv
+        RegWqGF = gf : RegWqGV = gv : RegWqGO = go
+        RegWqSkip = New String(ff.GetUpperBound(0)) {}
+        RegWqGSkip = New String(ff.GetUpperBound(0)) {}
+    End Sub
+
+    <Fact>
+    Public Sub RegGetGivesDefaultsThenWhatRegPutSaved()
+        Reg_Get()
+        Assert.Equal({"NoDEL", "3", "1", "1", "M"}, {Opt_Delete, Opt_DaySedai, Opt_MonthSedai, Opt_YearSedai, Reg_Start})
+
+        Opt_Interval = "45" : Opt_Delete = "DEL" : Opt_PathnmTO = "E:\bk|USB1"
+        Opt_GenFol = "G:\gen" : Opt_GenVol = "GEN" : Reg_Start = "C"
+        SetTargets({"D:\docs", ""}, {"DATA", ""}, {"E:\bk", ""}, {"USB1", ""}, {"G:\gen", ""}, {"GEN", ""}, {"世代管理", ""})
+        Reg_Put()
+        Opt_Interval = "" : Opt_Delete = "" : Opt_DaySedai = "" : Opt_PathnmTO = "" : Reg_Start = ""
+        Reg_Get()
+
+        Assert.Equal({"45", "DEL", "3", "1", "1", "E:\bk|USB1"}, {Opt_Interval, Opt_Delete, Opt_DaySedai, Opt_MonthSedai, Opt_YearSedai, Opt_PathnmTO})
+        Assert.Equal({"D:\docs", "DATA", "E:\bk", "USB1", "G:\gen", "GEN", "世代管理"}, {RegWqFF(0), RegWqFV(0), RegWqTF(0), RegWqTV(0), RegWqGF(0), RegWqGV(0), RegWqGO(0)})
+        Assert.Equal({"G:\gen", "GEN", "C"}, {Opt_GenFol, Opt_GenVol, Reg_Start})
+    End Sub
+
+    <Fact>
+    Public Sub LogicalDevSetSkipsATargetWhoseVolumeIsNotMounted()
+        SetTargets({"D:\docs", ""}, {"NOT-MOUNTED", ""}, {"E:\bk", ""}, {"NOT-MOUNTED-TOO", ""}, {"", ""}, {"", ""}, {"", ""})
+        Logical_Dev_Set()
+        Assert.Equal("<skip>", RegWqSkip(0))
+        Assert.Equal("D:\docs", RegWqFF(0))
+    End Sub
+
+    <Fact>
+    Public Sub GenIchiranCollectsEachPairOnceSkippingRowsWithoutAFolder()
+        SetTargets({"a", "b", "c", "d", ""}, {"", "", "", "", ""}, {"", "", "", "", ""}, {"", "", "", "", ""},
+                   {"", "G:\gen", "G:\gen", "H:\gen", ""}, {"", "GEN", "GEN", "GEN2", ""}, {"", "世代管理", "", "世代管理", ""})
+        Gen_ichiran()
+        Assert.Equal(2, IGenFol)
+        Assert.Equal({"G:\gen", "GEN", "世代管理"}, {Gen_Fol(1), Gen_Vol(1), Gen_Option(1)})
+        Assert.Equal("H:\gen", Gen_Fol(2))
+
+        SetTargets({"a", ""}, {"", ""}, {"", ""}, {"", ""}, {"", ""}, {"", ""}, {"", ""})
+        Gen_ichiran()
+        Assert.Equal(0, IGenFol)
+        Assert.Equal({0, 0, 0}, {Gen_Fol.GetUpperBound(0), Gen_Vol.GetUpperBound(0), Gen_Option.GetUpperBound(0)})
+    End Sub
+
+    <Fact>
+    Public Sub GenerationScreenChoosesTheDestinationShownFirst()
+        ' The start window makes the grid table that the generation screen binds.
+        Dim start As 開始 = Global.WindowsApplication1.My.MyProject.Forms.開始
+        SetTargets({"D:\a", "D:\b", ""}, {"DATA", "DATA", ""}, {"E:\bk", "E:\bk", ""}, {"USB1", "USB1", ""},
+                   {"G:\gen", "H:\gen", ""}, {"GEN", "GEN2", ""}, {"世代管理", "世代管理", ""})
+        Dim screen As New 世代管理()
+        screen.Show()
+        Assert.Equal("<Folder>" & Opt_GenFol & " <Volume>" & Opt_GenVol, screen.ListBox1.Items(0))
+        ' A click on the first line picks the destination it shows.
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen.ListBox1, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Assert.Equal("<Folder>" & Opt_GenFol & " <Volume>" & Opt_GenVol, screen.ListBox1.Items(0))
+        screen.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub OptionsScreenOpensInFrontAndBringsTheStartWindowBack()
+        Dim start As 開始 = Global.WindowsApplication1.My.MyProject.Forms.開始
+        start.WindowState = FormWindowState.Normal
+        start.オプション設定ToolStripMenuItem1.PerformClick()
+        Assert.Equal(FormWindowState.Minimized, start.WindowState)
+        Global.WindowsApplication1.My.MyProject.Forms.オプション.戻るToolStripMenuItem.PerformClick()
+        Assert.Equal(FormWindowState.Normal, start.WindowState)
+    End Sub
+
+    <Fact>
+    Public Sub VolumeRenameChangesSettingsAndBackupFolder()
+        Dim toFol As String = System.IO.Path.Combine(Work, "to")
+        Dim genFol As String = System.IO.Path.Combine(Work, "gen")
+        SetTargets({"D:\docs", ""}, {"OLD", ""}, {toFol, ""}, {"OLD", ""}, {genFol, ""}, {"OLD", ""}, {"世代管理", ""})
+        System.IO.Directory.CreateDirectory(toFol & "\" & DoToFolSuffix & "\OLD")
+        Dim screen As New ボリューム名変更()
+        screen.TextBox1.Text = "OLD"
+        screen.TextBox2.Text = "NEW"
+        screen.変更処理の実行ToolStripMenuItem.PerformClick()
+
+        Assert.Equal({"NEW,", "NEW,", "NEW,"}, {GetSetting(Reg_appl, Reg_key, "FromVolume"), GetSetting(Reg_appl, Reg_key, "ToVolume"), GetSetting(Reg_appl, Reg_key, "GenVolume")})
+        Assert.False(System.IO.Directory.Exists(toFol & "\" & DoToFolSuffix & "\OLD"))
+        Assert.True(System.IO.Directory.Exists(toFol & "\" & DoToFolSuffix & "\NEW"))
+        screen.Dispose()
+    End Sub
+End Class
