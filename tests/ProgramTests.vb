@@ -1,6 +1,6 @@
 ' Each test goes through the program's own code under Mono: the settings, the drive check of the
-' backup run, the generation lists and the volume rename. None reaches a message box or a folder
-' dialog, and each keeps its settings under its own application name.
+' backup run, the generation lists, the options screen and the volume rename. None reaches a message
+' box or a folder dialog, and each keeps its settings under its own application name.
 Public Class ProgramTests
     Private ReadOnly Work As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "WindowsApplication1.Tests")
 
