@@ -1,5 +1,6 @@
-' Each test goes through the program's own code under Mono: the settings, the drive check of the
-' backup run, the generation lists, the options screen and the volume rename. None reaches a message
+' Each test goes through the program's own code under Mono: the settings, the start window list and
+' its skip toggle, the backup settings screen, the drive check of the backup run, the generation
+' lists, the options screen and the volume rename. None reaches a message
 ' box or a folder dialog, and each keeps its settings under its own application name.
 Public Class ProgramTests
     Private ReadOnly Work As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "WindowsApplication1.Tests")
@@ -21,6 +22,11 @@ Public Class ProgramTests
         RegWqGSkip = New String(ff.GetUpperBound(0)) {}
     End Sub
 
+    ' Calls a control's protected On<Event> method, as the control does when the event happens.
+    Private Sub Raise(target As Control, method As String, e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
     <Fact>
     Public Sub RegGetGivesDefaultsThenWhatRegPutSaved()
         Reg_Get()
@@ -36,6 +42,58 @@ Public Class ProgramTests
         Assert.Equal({"45", "DEL", "3", "1", "1", "E:\bk|USB1"}, {Opt_Interval, Opt_Delete, Opt_DaySedai, Opt_MonthSedai, Opt_YearSedai, Opt_PathnmTO})
         Assert.Equal({"D:\docs", "DATA", "E:\bk", "USB1", "G:\gen", "GEN", "世代管理"}, {RegWqFF(0), RegWqFV(0), RegWqTF(0), RegWqTV(0), RegWqGF(0), RegWqGV(0), RegWqGO(0)})
         Assert.Equal({"G:\gen", "GEN", "C"}, {Opt_GenFol, Opt_GenVol, Reg_Start})
+    End Sub
+
+    ' Saves two targets and opens a start window as the program does, then activates it.
+    Private Function OpenStartWindow() As 開始
+        ' Paths without a drive letter make Drv_Free_Space return at once.
+        SetTargets({"/src/a", "/src/b", ""}, {"DATA", "DATA", ""}, {Work, Work, ""}, {"USB1", "USB1", ""}, {"", "", ""}, {"", "", ""}, {"", "", ""})
+        Reg_Put()
+        ' The program makes one start window, with no grid table before it; the first here stays
+        ' the default instance that the other tests use.
+        Dim first As 開始 = Global.WindowsApplication1.My.MyProject.Forms.開始
+        DGV0D = Nothing : GDGV0D = Nothing : Swactive_Kaishi = False
+        Dim start As New 開始()
+        start.Show()
+        Raise(start, "OnActivated", EventArgs.Empty)
+        Return start
+    End Function
+
+    <Fact>
+    Public Sub StartWindowListsTheSavedTargets()
+        Dim start As 開始 = OpenStartWindow()
+        Assert.Equal(2, DGV0T.Rows.Count)
+        Assert.Equal({"/src/a", "対象", "/src/b", "対象"}, {DGV0T.Rows(0).Item(0), DGV0T.Rows(0).Item(5), DGV0T.Rows(1).Item(0), DGV0T.Rows(1).Item(5)})
+        start.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub RightClickOnARowHeaderTogglesSkip()
+        Dim start As 開始 = OpenStartWindow()
+        Dim cell As Drawing.Rectangle = start.DataGrid0.GetCellBounds(1, 0)
+        Dim click As New MouseEventArgs(MouseButtons.Right, 1, cell.Left - 5, cell.Top + cell.Height \ 2, 0)
+        Raise(start.DataGrid0, "OnMouseUp", click)
+        Assert.Equal({"<skip>", "今回対象外"}, {RegWqSkip(1), start.DataGrid0.Item(1, 5)})
+        Raise(start.DataGrid0, "OnMouseUp", click)
+        Assert.Equal({"", "対象"}, {RegWqSkip(1), start.DataGrid0.Item(1, 5)})
+        start.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub BackupSettingsConfirmAddsOneRowASource()
+        Dim start As 開始 = Global.WindowsApplication1.My.MyProject.Forms.開始
+        SetTargets({""}, {""}, {""}, {""}, {""}, {""}, {""})
+        Dim screen As New バックアップ対象設定()
+        screen.Show()
+        screen.ListBox1.Items.Add("/src/a|DATA")
+        screen.ListBox1.Items.Add("/src/b|DATA2")
+        screen.backup.Text = "/bk|USB1"
+        screen.Button3.PerformClick()
+        Assert.Equal(2, DGV0T.Rows.Count)
+        Assert.Equal({"/src/a", "DATA", "/bk", "USB1"}, {DGV0T.Rows(0).Item(0), DGV0T.Rows(0).Item(1), DGV0T.Rows(0).Item(2), DGV0T.Rows(0).Item(3)})
+        Assert.Equal({"/src/b", "DATA2", "/bk", "USB1"}, {DGV0T.Rows(1).Item(0), DGV0T.Rows(1).Item(1), DGV0T.Rows(1).Item(2), DGV0T.Rows(1).Item(3)})
+        Assert.Equal(0, screen.ListBox1.Items.Count)
+        screen.Dispose()
     End Sub
 
     <Fact>
@@ -71,7 +129,7 @@ Public Class ProgramTests
         screen.Show()
         Assert.Equal("<Folder>" & Opt_GenFol & " <Volume>" & Opt_GenVol, screen.ListBox1.Items(0))
         ' A click on the first line picks the destination it shows.
-        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(screen.ListBox1, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Raise(screen.ListBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
         Assert.Equal("<Folder>" & Opt_GenFol & " <Volume>" & Opt_GenVol, screen.ListBox1.Items(0))
         screen.Dispose()
     End Sub
