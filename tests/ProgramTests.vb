@@ -1,7 +1,7 @@
 ' Each test goes through the program's own code under Mono: the settings, the start window list and
 ' its skip toggle, the backup settings screen, the drive check of the backup run, the generation
-' lists, the options screen and the volume rename. None reaches a message
-' box or a folder dialog, and each keeps its settings under its own application name.
+' lists, the options screen and the volume rename. None reaches a message box or a folder dialog,
+' and each keeps its settings under its own application name.
 Public Class ProgramTests
     Private ReadOnly Work As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "WindowsApplication1.Tests")
 
@@ -49,8 +49,8 @@ Public Class ProgramTests
         ' Paths without a drive letter make Drv_Free_Space return at once.
         SetTargets({"/src/a", "/src/b", ""}, {"DATA", "DATA", ""}, {Work, Work, ""}, {"USB1", "USB1", ""}, {"", "", ""}, {"", "", ""}, {"", "", ""})
         Reg_Put()
-        ' The program makes one start window, with no grid table before it; the first here stays
-        ' the default instance that the other tests use.
+        ' The program makes one start window, with no grid table before it, so the grid table of
+        ' the first one (the default instance the other tests use) is let go before a new one.
         Dim first As 開始 = Global.WindowsApplication1.My.MyProject.Forms.開始
         DGV0D = Nothing : GDGV0D = Nothing : Swactive_Kaishi = False
         Dim start As New 開始()
