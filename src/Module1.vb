@@ -789,6 +789,8 @@ Module Module1
         WqWork(Twn) = Tfw
 
         FfW = RegWqFF(ii)
+        ' With the source root missing, nothing in its backup is deleted.
+        If Not System.IO.Directory.Exists(FfW) Then Exit Sub
         'Ffw→Fwとしてファイルチェック
         Del_File_Check()
         '再帰(Folder有り)は並べる
@@ -869,7 +871,7 @@ Module Module1
             Catch ex As Exception
                 MsgBox("障害あり　" & Tfw & "    " & fil)
             End Try
-        Else
+        ElseIf Opt_Delete = "DEL" Then
             '元に存在しないフオルダを削除する
             System.IO.Directory.Delete(Tfw, True)
             LnMg = "フォルダ削除"

@@ -178,7 +178,7 @@ Public Class 開始
 
         Dim col As Long = ht.Column
         Dim row As Long = ht.Row
-        If row > DGV0T.Rows.Count Then Return
+        If row >= DGV0T.Rows.Count Then Return
         If row < 0 Then Return
         If e.Button = MouseButtons.Right Then
             If RegWqSkip(row) = "" Then

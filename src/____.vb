@@ -131,9 +131,10 @@ Public Class 世代管理
             MsgBox("世代管理の保管先が未設定です")
             Return
         End If
-        ' The form is disposed after Shori_Start returns, whether or not its checks passed.
+        ' The form is disposed once Shori_Start has minimized it to start the run; when a check
+        ' fails it stays open.
         Shori_Start()
-        Me.Dispose()
+        If WindowState = FormWindowState.Minimized Then Me.Dispose()
     End Sub
 
     Private Sub Shori_Start()
@@ -144,19 +145,22 @@ Public Class 世代管理
         Opt_MonthSedai = KikanMonth.SelectedItem
         Opt_YearSedai = KikanYear.SelectedItem
         ' And binds tighter than Or, so this rejects any day count of 0, and also a year count
-        ' above 0 with a month count of 0.
+        ' above 0 with a month count of 0. A rejected count is not kept: the saved ones are read
+        ' back.
         If (Opt_YearSedai > 0) And (Opt_MonthSedai = 0) Or Opt_DaySedai = 0 Then
             MsgBox("年の世代を保管するときは日と月の世代管理も必要です。１世代以上を指定してください。")
+            Reg_Get()
             Return
         End If
         If (Opt_MonthSedai > 0) And (Opt_DaySedai = 0) Then
             MsgBox("月の世代を保管するときは日の世代管理も必要です。１世代以上を指定してください。")
+            Reg_Get()
             Return
         End If
         Reg_Put()
         Sedai_Logical_Dev_Set()
         'バックアップの対象を表示の為のクリア
-        DGV0T.Clear()
+        GDGV0T.Clear()
         DataGrid0.Refresh()
 
         retryf = False
@@ -167,10 +171,10 @@ Public Class 世代管理
         For i = 0 To RegWqFF.GetUpperBound(0)
             If RegWqGF(i) <> "" And RegWqGSkip(i) <> "<skip>" Then
                 retryf = True
-                GDGV0T.Rows.Add(RegWqFF(i), RegWqFV(i), RegWqFF(i), RegWqFV(i), RegWqGF(i), RegWqGV(i))
+                GDGV0T.Rows.Add(RegWqFF(i), RegWqFV(i), RegWqTF(i), RegWqTV(i), RegWqGF(i), RegWqGV(i))
             End If
         Next
-        DataGrid0.SetDataBinding(DGV0D, "tbl0")
+        DataGrid0.SetDataBinding(GDGV0D, "Gtbl0")
         Me.Refresh()
 
         If retryf = False Then
@@ -295,7 +299,7 @@ Public Class 世代管理
         Dim r As Long = hti.Row
 
         '未設定行の後ろのとき　表示抜け
-        If r > GDGV0T.Rows.Count Then
+        If r >= GDGV0T.Rows.Count Then
             Return
         End If
         '行以外の部分のとき　表示抜け

@@ -79,6 +79,7 @@ Public Class ボリューム名変更
         endmsg.Text = "処理開始"
         ' バックアップ元のボリューム名の変換
         Ic = 0
+        Icgen = 0
         ' RegWqFF, RegWqFV, RegWqTF and RegWqGF are read with the same index, so they must stay
         ' parallel and equally long.
         For i = 0 To RegWqFF.GetUpperBound(0)

@@ -8,8 +8,8 @@ Public Class 世代管理処理実行
     Dim Check_Jikko_Volume() As String
     Dim ICJf As Long
     ''' <summary>
-    ''' Index into the RegWq arrays. It is reset only once per run, in Start_Sedai_BackUp, and is
-    ''' advanced by Day1_BackUp_Jikko.
+    ''' Index into the RegWq arrays. It is reset for each generation folder in Start_Sedai_BackUp,
+    ''' and is advanced by Day1_BackUp_Jikko.
     ''' </summary>
     Dim IIgg As Long
     Dim wfn As String            '作業用ファイル名
@@ -77,7 +77,7 @@ Public Class 世代管理処理実行
         '
         Dim WSed As Boolean = False
         i = 0
-        Do While i < RegWqGO.GetUpperBound(0)
+        Do While i <= RegWqGO.GetUpperBound(0)
             If RegWqGO(i) <> "" Then
                 WSed = True
             End If
@@ -116,6 +116,7 @@ Public Class 世代管理処理実行
                 WqEnd = "ProcessStart"
                 SaveSetting(Reg_appl, Reg_key, "NormalEnd", WqEnd)
 
+                IIgg = 0
                 Generation_Backup_Jikko()
                 WqEnd = "NormalEnd"
                 SaveSetting(Reg_appl, Reg_key, "NormalEnd", WqEnd)
@@ -275,7 +276,11 @@ Public Class 世代管理処理実行
             DelFol = ""
         Else
             If Directory.Exists(DelFol) Then
-                Directory.Delete(DelFol, True)
+                Try
+                    Directory.Delete(DelFol, True)
+                Catch ex As Exception
+                    MsgBox("削除不能　処理スキップ  " & DelFol)
+                End Try
             End If
             ListBox1.Items.Insert(0, "月レベル経過削除  ==> " & DelFol)
 
@@ -285,7 +290,11 @@ Public Class 世代管理処理実行
 
         '世代管理のファイルが存在する場合
         If Directory.Exists(DelFol) Then
-            Directory.Delete(DelFol, True)
+            Try
+                Directory.Delete(DelFol, True)
+            Catch ex As Exception
+                MsgBox("削除不能　処理スキップ  " & DelFol)
+            End Try
             ListBox1.Items.Insert(0, "年レベル経過削除 ==> " & DelFol)
         End If
 
@@ -437,12 +446,13 @@ Public Class 世代管理処理実行
     Private Sub Day1_BackUp_Jikko()
 
         Do
-            If IIgg >= RegWqFF.GetUpperBound(0) Then
+            If IIgg > RegWqFF.GetUpperBound(0) Then
                 Exit Do
             End If
             Dim SwNoShori As Boolean = False
-            ' Only entries marked for generation management and not marked "<skip>" are copied.
-            If RegWqGO(IIgg) = "世代管理" And RegWqGSkip(IIgg) <> "<skip>" Then
+            ' Only entries marked for generation management, not marked "<skip>" and kept in this
+            ' generation folder are copied.
+            If RegWqGO(IIgg) = "世代管理" And RegWqGSkip(IIgg) <> "<skip>" And RegWqGF(IIgg) = Opt_GenFol And RegWqGV(IIgg) = Opt_GenVol Then
                 SwNoShori = True
                 Label8.Text = Now()
                 If RegWqTF(IIgg) <> "" Then

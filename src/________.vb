@@ -103,7 +103,7 @@ Public Class バックアップ処理
         Dim dev_free_byte As Long
         Dim cc_Status As String
 
-        While (ii < RegWqFF.GetUpperBound(0))
+        While (ii <= RegWqFF.GetUpperBound(0))
             If RegWqFF(ii) <> "" Then
                 'セット先論理デバイスの空容量を求める
                 Dim RegWqStatus As String
@@ -117,7 +117,7 @@ Public Class バックアップ処理
                     ' Val yields bytes, and the product is rounded back into a Long as decimal
                     ' megabytes. For example, 123,456,789,012 bytes becomes 123457.
                     dev_free_byte = dev_free_byte * 0.000001
-                    DrvFreeSize = Format("######", dev_free_byte) & "MB"
+                    DrvFreeSize = Format(dev_free_byte, "######") & "MB"
                 Else
                     DrvFreeSize = "電源オフ"
                     RegWqStatus = "スキップ"
@@ -160,7 +160,7 @@ Public Class バックアップ処理
                     If ff = 0 Then
                         ds = "最新"
                     Else
-                        ds = " Backup=" + Format("######", CurDirBkup) + " Delete=" + Format("######", DelFileCnt)
+                        ds = " Backup=" + Format(CurDirBkup, "######") + " Delete=" + Format(DelFileCnt, "######")
                         ' Any copied or deleted file in any job enables the generation-management
                         ' step after the loop. If nothing changed, that step is refused.
                         SW_Backup_Jikko = True
@@ -175,7 +175,7 @@ Public Class バックアップ処理
                     DrvFreeSize = DrvFreeSize.Replace(",", "") 'カンマを取り除く
                     dev_free_byte = Val(DrvFreeSize)
                     dev_free_byte = dev_free_byte * 0.000001
-                    DrvFreeSize = Format("######", dev_free_byte) & "MB"
+                    DrvFreeSize = Format(dev_free_byte, "######") & "MB"
 
 
                     DGV0T.Rows.Add(RegWqFF(ii), RegWqFV(ii), RegWqTF(ii), RegWqTV(ii), DrvFreeSize, ds)

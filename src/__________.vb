@@ -260,7 +260,7 @@ Public Class バックアップ対象設定
 
         ' HitTest gives -1 for clicks outside the rows, such as on headers or empty space, and
         ' those clicks are ignored.
-        If NowRow > DGV0T.Rows.Count Then Exit Sub
+        If NowRow >= DGV0T.Rows.Count Then Exit Sub
         If NowRow < 0 Then Exit Sub
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -314,7 +314,8 @@ Public Class バックアップ対象設定
                 Dim item7 As String
                 Dim item8 As String
 
-
+                ' The From list starts empty, so a pair whose row was deleted is not saved again.
+                ReDim RegWqFF(DGV0T.Rows.Count)
                 For i = 0 To DGV0T.Rows.Count - 1
 
                     ' Spaces are stripped from the From and To paths before saving, and a row
@@ -375,7 +376,7 @@ Public Class バックアップ対象設定
         Me.Dispose()
 
         Sw_Settei_Ari = False
-        For i = 0 To RegWqFF.GetLowerBound(0)
+        For i = 0 To RegWqFF.GetUpperBound(0)
             If RegWqFF(i) <> "" Then
                 Sw_Settei_Ari = True
             End If

@@ -1,7 +1,8 @@
 ' Each test goes through the program's own code under Mono: the settings, the start window list and
-' its skip toggle, the backup settings screen, the drive check of the backup run, the generation
-' lists, the options screen and the volume rename. None reaches a message box or a folder dialog,
-' and each keeps its settings under its own application name.
+' its skip toggle, the backup settings screen, the drive check and the delete step of the backup
+' run, the generation lists, the options screen and the volume rename. A message box a test reaches
+' is answered by Answer, none reaches a folder dialog, and each keeps its settings under its own
+' application name.
 Public Class ProgramTests
     Private ReadOnly Work As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "WindowsApplication1.Tests")
 
@@ -25,6 +26,17 @@ Public Class ProgramTests
     ' Calls a control's protected On<Event> method, as the control does when the event happens.
     Private Sub Raise(target As Control, method As String, e As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    ' Answers the next message box, which is the one modal form, as the user would.
+    Private Sub Answer(result As DialogResult)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms
+                                       If box.Modal Then timer.Dispose() : box.DialogResult = result : Return
+                                   Next
+                               End Sub
+        timer.Start()
     End Sub
 
     <Fact>
@@ -97,6 +109,53 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub BackupSettingsBackSavesTheListAsItStands()
+        Dim start As 開始 = Global.WindowsApplication1.My.MyProject.Forms.開始
+        SetTargets({"", "/src/b", ""}, {"", "DATA", ""}, {"", "/bk", ""}, {"", "USB1", ""}, {"", "", ""}, {"", "", ""}, {"", "", ""})
+        Sw_Settei_Ari = False
+        Dim screen As New バックアップ対象設定()
+        screen.Show()
+        screen.戻るToolStripMenuItem.PerformClick()
+        Assert.True(Sw_Settei_Ari)
+
+        ' A right click deletes the only row; Yes then saves an empty list.
+        screen = New バックアップ対象設定()
+        screen.Show()
+        Dim cell As Drawing.Rectangle = screen.DataGrid0.GetCellBounds(0, 0)
+        Raise(screen.DataGrid0, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, cell.Left + 5, cell.Top + 5, 0))
+        Answer(DialogResult.Yes)
+        screen.戻るToolStripMenuItem.PerformClick()
+        Assert.Equal("", GetSetting(Reg_appl, Reg_key, "FromFolder"))
+        Assert.False(Sw_Settei_Ari)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteStepRemovesOnlyWhatTheSourceNoLongerHolds()
+        ' "<source>:<path>" is read as drive and path, so the backup of this source is
+        ' "<To>\Now\DATA" & "rc" and its folder "old" stands for one the source no longer has.
+        Dim source As String = Work & "/s:rc"
+        Dim backup As String = Work & "/bk\" & DoToFolSuffix & "\DATArc"
+        SetTargets({source, ""}, {"DATA", ""}, {Work & "/bk", ""}, {"USB1", ""}, {"", ""}, {"", ""}, {"", ""})
+        System.IO.Directory.CreateDirectory(source)
+        System.IO.Directory.CreateDirectory(backup & "/old")
+        Sw_ProType = 0 : ii = 0
+        Opt_Delete = "NoDEL"
+        Delete_Restore_Shori()
+        Assert.True(System.IO.Directory.Exists(backup & "/old"))
+
+        ' A missing source root is not taken as a source that dropped everything.
+        Opt_Delete = "DEL"
+        System.IO.Directory.Delete(source)
+        Delete_Restore_Shori()
+        Assert.True(System.IO.Directory.Exists(backup & "/old"))
+
+        System.IO.Directory.CreateDirectory(source)
+        Delete_Restore_Shori()
+        Assert.False(System.IO.Directory.Exists(backup & "/old"))
+        Assert.True(System.IO.Directory.Exists(backup))
+    End Sub
+
+    <Fact>
     Public Sub LogicalDevSetSkipsATargetWhoseVolumeIsNotMounted()
         SetTargets({"D:\docs", ""}, {"NOT-MOUNTED", ""}, {"E:\bk", ""}, {"NOT-MOUNTED-TOO", ""}, {"", ""}, {"", ""}, {"", ""})
         Logical_Dev_Set()
@@ -131,6 +190,14 @@ Public Class ProgramTests
         ' A click on the first line picks the destination it shows.
         Raise(screen.ListBox1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
         Assert.Equal("<Folder>" & Opt_GenFol & " <Volume>" & Opt_GenVol, screen.ListBox1.Items(0))
+
+        ' A day count that fails the check shows its message and leaves the screen open, with the
+        ' saved count (here the default) still in use.
+        screen.KikanDay.SelectedIndex = -1
+        Answer(DialogResult.OK)
+        screen.世代バックアップの開始ToolStripMenuItem.PerformClick()
+        Assert.False(screen.IsDisposed)
+        Assert.Equal("3", Opt_DaySedai)
         screen.Dispose()
     End Sub
 
