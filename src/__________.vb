@@ -314,6 +314,7 @@ Public Class バックアップ対象設定
                 Dim item7 As String
                 Dim item8 As String
 
+
                 ' The From list starts empty, so a pair whose row was deleted is not saved again.
                 ReDim RegWqFF(DGV0T.Rows.Count)
                 For i = 0 To DGV0T.Rows.Count - 1
