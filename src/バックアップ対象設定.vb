@@ -304,15 +304,13 @@ Public Class バックアップ対象設定
 
             If MessageBox.Show("バックアップ設定を変更しています。はい=変更結果保持　いいえ=元のまま", "バックアップ設定の維持確認", MessageBoxButtons.YesNo) = DialogResult.Yes Then
                 ''動説
+                Dim item0 As String
                 Dim item1 As String
                 Dim item2 As String
-                Dim item3a As String
                 Dim item3 As String
-                Dim item4 As String
                 Dim item5 As String
                 Dim item6 As String
                 Dim item7 As String
-                Dim item8 As String
 
 
                 ' The From list starts empty, so a pair whose row was deleted is not saved again.
@@ -321,20 +319,20 @@ Public Class バックアップ対象設定
 
                     ' Spaces are stripped from the From and To paths before saving, and a row
                     ' whose From is then empty is not written.
-                    item3a = DGV0T.Rows(i).Item(0)
-                    item3a = Replace(item3a, " ", "")
+                    item0 = DGV0T.Rows(i).Item(0)
+                    item0 = Replace(item0, " ", "")
                     item1 = DGV0T.Rows(i).Item(1)
 
-                    item4 = DGV0T.Rows(i).Item(2)
-                    item4 = Replace(item4, " ", "")
-                    item2 = DGV0T.Rows(i).Item(3)
+                    item2 = DGV0T.Rows(i).Item(2)
+                    item2 = Replace(item2, " ", "")
+                    item3 = DGV0T.Rows(i).Item(3)
                     ' Grid columns 5, 6 and 7 (option, Sfolder, SVolume) go to RegWqGO, RegWqGF
                     ' and RegWqGV, and the skip flags are reset to empty.
-                    item7 = DGV0T.Rows(i).Item(5)
-                    item8 = DGV0T.Rows(i).Item(6)
-                    item3 = DGV0T.Rows(i).Item(7)
+                    item5 = DGV0T.Rows(i).Item(5)
+                    item6 = DGV0T.Rows(i).Item(6)
+                    item7 = DGV0T.Rows(i).Item(7)
 
-                    If item3a <> "" Then
+                    If item0 <> "" Then
 
 
                         ' ReDim Preserve to i+1 keeps the existing entries and makes sure index i
@@ -353,17 +351,17 @@ Public Class バックアップ対象設定
                         ReDim Preserve RegWqSkip(i2)
                         ReDim Preserve RegWqGSkip(i2)
 
-                        RegWqFF(i) = item3a
+                        RegWqFF(i) = item0
                         RegWqFV(i) = item1
-                        RegWqTF(i) = item4
-                        RegWqTV(i) = item2
+                        RegWqTF(i) = item2
+                        RegWqTV(i) = item3
 
                         RegWqSkip(i) = ""
                         RegWqGSkip(i) = ""
 
-                        RegWqGO(i) = item7
-                        RegWqGF(i) = item8
-                        RegWqGV(i) = item3
+                        RegWqGO(i) = item5
+                        RegWqGF(i) = item6
+                        RegWqGV(i) = item7
 
                     End If
 

@@ -4,7 +4,7 @@ Public Class ボリューム名変更
     Dim Ic, Icgen As Long
     Dim iijj As Long
     Dim wq0() As String
-    Dim w, x, y, wa, xa As String
+    Dim BefVol, AftVol, HokanFol, BefFol, AftFol As String
     Dim Msg, Wlvl As String
     Dim Sweq As Boolean
     Private Sub ボリューム名変更_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -69,9 +69,9 @@ Public Class ボリューム名変更
     Private Sub 変更処理の実行ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 変更処理の実行ToolStripMenuItem.Click
         ' ボリューム名変更　変更処理の実行
         Dim lvl As Long
-        w = TextBox1.Text ' 変更されるボリューム名
-        x = TextBox2.Text  ' 変更後のボリューム名
-        If w = x Then
+        BefVol = TextBox1.Text ' 変更されるボリューム名
+        AftVol = TextBox2.Text  ' 変更後のボリューム名
+        If BefVol = AftVol Then
             If MessageBox.Show("変更前と後のボリューム名が同じです　処理を続けますか　?", "実行確認", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
@@ -83,47 +83,47 @@ Public Class ボリューム名変更
         ' RegWqFF, RegWqFV, RegWqTF and RegWqGF are read with the same index, so they must stay
         ' parallel and equally long.
         For i = 0 To RegWqFF.GetUpperBound(0)
-            If w = RegWqFV(i) Then
+            If BefVol = RegWqFV(i) Then
                 Msg = "バックアップ元変換指定 "
-                ListBox1.Items.Add(Msg & RegWqFF(i) & "   " & RegWqFV(i) & "==>" & x)
-                y = RegWqTF(i)  ' バックアップ先対象
-                ' y is a form-level field that Taisho_HokanNow and Taisho_HokanGen read, so it
-                ' must be set just before each call.
+                ListBox1.Items.Add(Msg & RegWqFF(i) & "   " & RegWqFV(i) & "==>" & AftVol)
+                HokanFol = RegWqTF(i)  ' バックアップ先対象
+                ' HokanFol is a form-level field that Taisho_HokanNow and Taisho_HokanGen read, so
+                ' it must be set just before each call.
                 Taisho_HokanNow()
-                y = RegWqGF(i)  ' 世代保管先対象
+                HokanFol = RegWqGF(i)  ' 世代保管先対象
                 Taisho_HokanGen()
                 ' Only the arrays change here. Reg_Put runs after all folder renames, so the
                 ' stored settings change last.
-                RegWqFV(i) = x  ' 同時にレジストリ内容の変換
+                RegWqFV(i) = AftVol  ' 同時にレジストリ内容の変換
             End If
         Next
         ' バックアップ先のボリューム名の変換
         For i = 0 To RegWqTF.GetUpperBound(0)
-            If w = RegWqTV(i) Then
+            If BefVol = RegWqTV(i) Then
                 Msg = "バックアップ先変換指定 "
-                ListBox1.Items.Add(Msg & RegWqTF(i) & "   " & RegWqTV(i) & "==>" & x)
-                RegWqTV(i) = x  ' 同時にレジストリ内容の変換
+                ListBox1.Items.Add(Msg & RegWqTF(i) & "   " & RegWqTV(i) & "==>" & AftVol)
+                RegWqTV(i) = AftVol  ' 同時にレジストリ内容の変換
             End If
         Next
         ' 世代保管先のボリューム名の変換
         For i = 0 To RegWqGF.GetUpperBound(0)
-            If w = RegWqGV(i) Then
+            If BefVol = RegWqGV(i) Then
                 Msg = "世代管理先変換指定 "
-                ListBox1.Items.Add(Msg & RegWqGF(i) & "   " & RegWqGV(i) & "==>" & x)
-                RegWqGV(i) = x  ' 同時にレジストリ内容の変換
+                ListBox1.Items.Add(Msg & RegWqGF(i) & "   " & RegWqGV(i) & "==>" & AftVol)
+                RegWqGV(i) = AftVol  ' 同時にレジストリ内容の変換
             End If
         Next
         ' バックアップの対象の変換
         For iijj = 1 To Ic
-            wa = CFrom(iijj) & "\" & DoToFolSuffix & "\" & w
-            xa = CFrom(iijj) & "\" & DoToFolSuffix & "\" & x
+            BefFol = CFrom(iijj) & "\" & DoToFolSuffix & "\" & BefVol
+            AftFol = CFrom(iijj) & "\" & DoToFolSuffix & "\" & AftVol
             ' A folder is moved only when the old one exists and the new one does not, so running
             ' twice or using the same names moves nothing.
-            If System.IO.Directory.Exists(wa) And Not System.IO.Directory.Exists(xa) Then
+            If System.IO.Directory.Exists(BefFol) And Not System.IO.Directory.Exists(AftFol) Then
                 ' フォルダ名の変換
-                System.IO.Directory.Move(wa, xa)
+                System.IO.Directory.Move(BefFol, AftFol)
                 Msg = "バックアップ先変換処理 "
-                ListBox1.Items.Add(Msg & wa & "==>" & xa)
+                ListBox1.Items.Add(Msg & BefFol & "==>" & AftFol)
             End If
         Next
         ' 世代管理の対象の変換とフォルダ名の変換
@@ -151,36 +151,36 @@ Public Class ボリューム名変更
         endmsg.Text = "処理終了"
     End Sub
     ''' <summary>
-    ''' This reads the fields w, x, iijj and Wlvl, so the caller sets them first.
+    ''' This reads the fields BefVol, AftVol, iijj and Wlvl, so the caller sets them first.
     ''' </summary>
     Private Sub Sedai_Chang()
-        wa = GenCfrom(iijj) & "\" & Wlvl & "\" & w
-        xa = GenCfrom(iijj) & "\" & Wlvl & "\" & x
-        If System.IO.Directory.Exists(wa) And Not System.IO.Directory.Exists(xa) Then
+        BefFol = GenCfrom(iijj) & "\" & Wlvl & "\" & BefVol
+        AftFol = GenCfrom(iijj) & "\" & Wlvl & "\" & AftVol
+        If System.IO.Directory.Exists(BefFol) And Not System.IO.Directory.Exists(AftFol) Then
             ' フォルダ名の変換
-            System.IO.Directory.Move(wa, xa)
+            System.IO.Directory.Move(BefFol, AftFol)
             Msg = "世代保管先変換処理 "
-            ListBox1.Items.Add(Msg & wa & "==>" & xa)
+            ListBox1.Items.Add(Msg & BefFol & "==>" & AftFol)
         End If
     End Sub
     Private Sub Taisho_HokanNow()
         ' 変換対象の蓄積
         For jj = 1 To Ic
             ' An already listed target is not added again, so Ic counts distinct targets.
-            If CFrom(jj) = y Then Exit Sub
+            If CFrom(jj) = HokanFol Then Exit Sub
         Next
         Ic = Ic + 1
         ReDim Preserve CFrom(Ic)
-        CFrom(Ic) = y
+        CFrom(Ic) = HokanFol
     End Sub
     Private Sub Taisho_HokanGen()
         ' 変換対象の蓄積
         For jj = 1 To Icgen
-            If GenCfrom(jj) = y Then Exit Sub
+            If GenCfrom(jj) = HokanFol Then Exit Sub
         Next
         Icgen = Icgen + 1
         ReDim Preserve GenCfrom(Icgen)
-        GenCfrom(Icgen) = y
+        GenCfrom(Icgen) = HokanFol
     End Sub
     Private Sub 戻るToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 戻るToolStripMenuItem.Click
         Swactive_Kaishi = False

@@ -315,7 +315,7 @@ Public Class 世代管理処理実行
         Application.Exit()
     End Sub
 
-    Private Sub バックアップ処理_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub 世代管理処理実行_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Timer1.Enabled = True
         For i = 0 To RegWqFF.GetUpperBound(0)
