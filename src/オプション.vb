@@ -35,8 +35,6 @@ Public Class オプション
         Dim KikanDayList() As String = {1, 2, 3, 4, 5, 6, 7}
         KikanDay.Items.AddRange(KikanDayList)
 
-        Dim KikanList() As String = {10, 15, 30, 45, 60, 120}
-
         KikanDay.SelectedItem = Opt_DaySedai
         KikanMonth.SelectedItem = Opt_MonthSedai
         KikanYear.SelectedItem = Opt_YearSedai

@@ -197,29 +197,21 @@ Public Class 世代管理
     End Sub
 
     Private Sub 世代管理_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim FromFoval(5) As String
-        Dim FromMoval(5) As String
-        Dim KikanMoval(5) As String
-        Dim KikanYeval(4) As String
+        Dim KikanDayList() As String
+        Dim KikanMonthList() As String
+        Dim KikanYearList() As String
 
         'データグリッドに表示データを集める
 
         Grid_Ichiran_hyoji()
 
-        Dim y As Integer
-        y = 1
         ' The year choices are 1 to 5, the month choices 1 to 6 and the day choices 1 to 7.
-        KikanYeval = {y, y + 1, 2 + y, 3 + y, 4 + y}
-        KikanYear.Items.AddRange(KikanYeval)
-        y = 1
-        FromMoval = {y, y + 1, 2 + y, 3 + y, 4 + y, 5 + y}
-        KikanMonth.Items.AddRange(FromMoval)
-        y = 1
-        FromFoval = {y, y + 1, 2 + y, 3 + y, 4 + y, 5 + y, 6 + y}
-        KikanDay.Items.AddRange(FromFoval)
-
-        y = 0
-        KikanMoval = {10 + y, 15 + y, 30 + y, 45 + y, 60 + y, 120 + y}
+        KikanYearList = {1, 2, 3, 4, 5}
+        KikanYear.Items.AddRange(KikanYearList)
+        KikanMonthList = {1, 2, 3, 4, 5, 6}
+        KikanMonth.Items.AddRange(KikanMonthList)
+        KikanDayList = {1, 2, 3, 4, 5, 6, 7}
+        KikanDay.Items.AddRange(KikanDayList)
 
         'デイリー世代をコンボボックスに表示
         KikanDay.SelectedItem = Opt_DaySedai
