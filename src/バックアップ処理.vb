@@ -125,7 +125,7 @@ Public Class バックアップ処理
 
 
                 DGV0T.Rows.Add(RegWqFF(ii), RegWqFV(ii), RegWqTF(ii), RegWqTV(ii), DrvFreeSize, RegWqStatus) 'セット状況を書き込み
-                DataGrid2.SetDataBinding((DGV0D), ("tbl0"))
+                DataGrid2.SetDataBinding(DGV0D, "tbl0")
                 Label8.Text = Now
                 cell.RowNumber = ii + 3
                 cell.ColumnNumber = 0
@@ -190,7 +190,7 @@ Public Class バックアップ処理
 
         cc_Status = "       <処理完了>"
 
-        ListBox1.Items.Insert(0, (cc_Status))
+        ListBox1.Items.Insert(0, cc_Status)
 
         Label9.Text = BackUpFile
         Label5.Text = "完了時刻"
@@ -198,8 +198,7 @@ Public Class バックアップ処理
         ' This is reached only when every configured target was "<skip>", meaning no backup took
         ' place.
         If jj = 0 Then
-            Dim Sys_Hensu As Object
-            Sys_Hensu = MsgBox("2001 装置の電源が入っていません。電源をいれてしばらく間を置いて再度実行してください。")
+            MsgBox("2001 装置の電源が入っていません。電源をいれてしばらく間を置いて再度実行してください。")
             Application.Restart()
             Exit Sub
         End If
@@ -209,8 +208,7 @@ Public Class バックアップ処理
             Exit Sub
         End If
         If SW_Backup_Jikko = False Then
-            Dim Sys_Hensu As Object
-            Sys_Hensu = MsgBox("今回は更新されたファイルがありませんでしたので世代の更新処理はしません")
+            MsgBox("今回は更新されたファイルがありませんでしたので世代の更新処理はしません")
             SW_Backup_Jikko = False
             Exit Sub
         End If
@@ -256,7 +254,7 @@ Public Class バックアップ処理
             End If
         Next
         Sw_ProType = 1
-        DataGrid2.SetDataBinding((DGV0D), ("tbl0"))
+        DataGrid2.SetDataBinding(DGV0D, "tbl0")
     End Sub
 
     ''' <summary>

@@ -131,19 +131,19 @@ Public Class ボリューム名変更
             ' Opt_DaySedai "3" gives the folders Day-1, Day-2 and Day-3 under each generation
             ' target.
             For lvl = 1 To CLng(Opt_DaySedai)
-                Wlvl = "Day-" & CStr(lvl)
+                Wlvl = "Day-" & lvl
                 Sedai_Chang()
             Next
         Next
         For iijj = 1 To Icgen
             For lvl = 1 To CLng(Opt_MonthSedai)
-                Wlvl = "Month-" & CStr(lvl)
+                Wlvl = "Month-" & lvl
                 Sedai_Chang()
             Next
         Next
         For iijj = 1 To Icgen
             For lvl = 1 To CLng(Opt_YearSedai)
-                Wlvl = "Year-" & CStr(lvl)
+                Wlvl = "Year-" & lvl
                 Sedai_Chang()
             Next
         Next

@@ -224,11 +224,11 @@ Public Class 世代管理
         'ラジオボタンに開始方法を表示
         Select Case Reg_Start
             ' These letters match the ones the radio button click handlers store.
-            Case ("A")
+            Case "A"
                 RadioButton1.Checked = True
-            Case ("M")
+            Case "M"
                 RadioButton2.Checked = True
-            Case ("C")
+            Case "C"
                 RadioButton3.Checked = True
         End Select
         '世代のバックアップ先をリストボックスに表示
@@ -264,12 +264,9 @@ Public Class 世代管理
         'データグリッドの全てのデータをクリアす
         GDGV0T.Clear()
         DataGrid0.Refresh()
-        Dim Gtmp As String
-        Gtmp = ""
         'データグリッドに表示データを集める
         For i = 0 To RegWqFF.GetUpperBound(0)
             If RegWqFF(i) <> "" Then
-                Gtmp = RegWqGV(i)
                 If RegWqGO(i) = "" Then
                     DrvFreeSize = "対象外"
                 End If
@@ -299,9 +296,7 @@ Public Class 世代管理
             Return
         End If
         '対象の行を求めてデータにセットし再表示
-        Dim tmpGn As DataRow
         ' The grid row number is used as the index into the RegWq arrays.
-        tmpGn = GDGV0T.Rows.Item(r)
         Dim tmpGT As String
         tmpGT = RegWqGO(r)
         ' A left click marks the row with the current destination. Any other button clears it.
@@ -339,7 +334,7 @@ Public Class 世代管理
         Reg_Put()
     End Sub
 
-    Private Sub バックアップ先の設定ToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles バックアップ先の設定ToolStripMenuItem.Click
+    Private Sub バックアップ先の設定ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles バックアップ先の設定ToolStripMenuItem.Click
         BackUp_dev_settei()
     End Sub
 

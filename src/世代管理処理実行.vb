@@ -1,7 +1,5 @@
 Imports System.IO
 Public Class 世代管理処理実行
-    ' Declare variables
-
     Dim SW_SedaiJikko As Boolean
     Dim SW_Shift_Skip As Boolean
     Dim Check_Jikko_Folder() As String
@@ -191,7 +189,7 @@ Public Class 世代管理処理実行
         '
         '最後の世代を削除。
         '
-        DelFol = Tfw & "\" & GenFlnm(0) & "-" & CStr((Gen(0) + 1))
+        DelFol = Tfw & "\" & GenFlnm(0) & "-" & (Gen(0) + 1)
 
         If Not Directory.Exists(DelFol) Then
             End_Line_Hyoji()
@@ -223,7 +221,7 @@ Public Class 世代管理処理実行
             ' Months are shifted first so that Month-1 is free before the expired day folder is
             ' moved into it.
             Gen_Shift_Shori()
-            wfn = Tfw & "\" & GenFlnm(0) & "-" & CStr((Gen(0) + 1))
+            wfn = Tfw & "\" & GenFlnm(0) & "-" & (Gen(0) + 1)
             wtn = Tfw & "\" & GenFlnm(1) & "-1"
             Directory.Move(wfn, wtn)
             ListBox1.Items.Insert(0, "日レベル経過削除 ==> " & wfn)
@@ -241,7 +239,7 @@ Public Class 世代管理処理実行
             ListBox1.Items.Insert(0, "日レベル経過削除 ==> " & DelFol)
         End If
         'ここから年の処理 
-        DelFol = Tfw & "\" & GenFlnm(1) & "-" & CStr((Gen(1) + 1))
+        DelFol = Tfw & "\" & GenFlnm(1) & "-" & (Gen(1) + 1)
         If Not Directory.Exists(DelFol) Then
             End_Line_Hyoji()
             Exit Sub
@@ -268,7 +266,7 @@ Public Class 世代管理処理実行
         '世代管理のファイルが存在する場合
         If SwSedai = True Then
             Gen_Shift_Shori()
-            wfn = Tfw & "\" & GenFlnm(1) & "-" & CStr((Gen(1) + 1))
+            wfn = Tfw & "\" & GenFlnm(1) & "-" & (Gen(1) + 1)
             wtn = Tfw & "\" & GenFlnm(2) & "-1"
             Directory.Move(wfn, wtn)
             ListBox1.Items.Insert(0, "月レベル経過削除 ==> " & wfn)
@@ -286,7 +284,7 @@ Public Class 世代管理処理実行
 
         End If
         '最後の（３番目）世代の削除
-        DelFol = Tfw & "\" & GenFlnm(2) & "-" & CStr((Gen(2) + 1))
+        DelFol = Tfw & "\" & GenFlnm(2) & "-" & (Gen(2) + 1)
 
         '世代管理のファイルが存在する場合
         If Directory.Exists(DelFol) Then
@@ -304,7 +302,7 @@ Public Class 世代管理処理実行
     Private Sub End_Line_Hyoji()
 
         Label5.Text = "完了時刻"
-        Label9.Text = CStr(BackUpFile)
+        Label9.Text = BackUpFile
         Label8.Text = Now()
         Refresh()
 
@@ -318,13 +316,8 @@ Public Class 世代管理処理実行
     Private Sub 世代管理処理実行_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Timer1.Enabled = True
-        For i = 0 To RegWqFF.GetUpperBound(0)
-            If RegWqFF(i) <> "" Then
-            End If
-        Next
 
         Sw_ProType = 2
-        Exit Sub
 
     End Sub
 
@@ -380,7 +373,7 @@ Public Class 世代管理処理実行
         ' keep every path rooted at the generation folder.
         DoToFol = Opt_GenFol
         '最後の（今日）世代の削除
-        wtn = DoToFol & "\" & GenFlnm(ii) & "-" & CStr((Gen(ii) + 1))
+        wtn = DoToFol & "\" & GenFlnm(ii) & "-" & (Gen(ii) + 1)
         DelFol = ""
         Dim SwErr3 As Boolean
         SwErr3 = False
@@ -405,9 +398,9 @@ Public Class 世代管理処理実行
             '世代数縮減　JをIに代入し、それに１を加算。
             j = (i + 1)
 
-            wtn = DoToFol & "\" & GenFlnm(ii) & "-" & CStr(j)
+            wtn = DoToFol & "\" & GenFlnm(ii) & "-" & j
 
-            wfn = DoToFol & "\" & GenFlnm(ii) & "-" & CStr(i)
+            wfn = DoToFol & "\" & GenFlnm(ii) & "-" & i
 
             '既に次世代が存在する場合、削除
             If Directory.Exists(wtn) Then
@@ -427,10 +420,6 @@ Public Class 世代管理処理実行
 
     End Sub
 
-
-    Private Sub 終るToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終るToolStripMenuItem.Click
-        Application.Exit()
-    End Sub
 
     Private Sub 戻るToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 戻るToolStripMenuItem.Click
 
@@ -485,9 +474,6 @@ Public Class 世代管理処理実行
 
 
         Loop
-
-
-        Exit Sub
 
     End Sub
 
